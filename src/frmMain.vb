@@ -29,13 +29,12 @@ Public Class frmMain
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        If mintCountDown > 0 Then
+            mintCountDown -= 1
+        End If
         If mintCountDown = 0 Then
             lcDispLabel()
             Application.DoEvents()
-        ElseIf mintCountDown < 0 Then
-            mintCountDown = -1
-        Else
-            mintCountDown -= 1
         End If
         picArrow.Visible = Not picArrow.Visible
 
