@@ -97,7 +97,7 @@ Public Class frmMain
         lcDispLabel()
         Application.DoEvents()
 
-        Dim strApiURLCALL As String = "https://fair-reception.example/services/apexrest/qrlog"
+        Dim strApiURLCALL As String = System.Configuration.ConfigurationManager.AppSettings("ApiURL")
 
         Dim cid = strCid
         Dim fid = lblUkeNo.Text

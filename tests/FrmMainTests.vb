@@ -2,6 +2,13 @@ Imports System.Reflection
 
 Public Class FrmMainTests
 
+    ' Starts the stand-in of the reception service where App.config's ApiURL points.
+    Shared Sub New()
+        Dim objUri As New Uri(Configuration.ConfigurationManager.AppSettings("ApiURL"))
+        Dim objService As New ReceptionStub.ReceptionService(objUri.GetLeftPart(UriPartial.Authority) & "/")
+        objService.Start()
+    End Sub
+
     ' Raises a control's event as Windows Forms does, through its protected On... method.
     Private Shared Sub Raise(target As Object, method As String, e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
@@ -13,6 +20,16 @@ Public Class FrmMainTests
         Application.DoEvents()
         Return frm
     End Function
+
+    ' Reads a code as a QR reader does: the code, then Enter.
+    Private Shared Sub Scan(frm As frmMain, strCode As String)
+        frm.txtQR.Text = strCode
+        Raise(frm.txtQR, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    Private Shared Sub AssertPanelEmpty(frm As frmMain)
+        Assert.Equal("", frm.lblCorp.Text & frm.lblName.Text & frm.lblColor.Text)
+    End Sub
 
     ' Acts on the 受付Ｎｏ設定 dialog once its modal loop runs.
     Private Shared Sub OnDialog(action As Action(Of frmUkeNo))
@@ -32,7 +49,7 @@ Public Class FrmMainTests
             Assert.Equal("展示会ＱＲコード受付", frm.Text)
             Assert.Equal("QRコードをリーダーにかざしてください", frm.Label1.Text)
             Assert.Equal("1", frm.lblUkeNo.Text)
-            Assert.Equal("", frm.lblCorp.Text & frm.lblName.Text & frm.lblColor.Text)
+            AssertPanelEmpty(frm)
             Assert.Same(frm.txtQR, frm.ActiveControl)
         End Using
     End Sub
@@ -76,6 +93,71 @@ Public Class FrmMainTests
             Raise(frm.Timer1, "OnTick", EventArgs.Empty)
             Assert.NotEqual(blnVisible, frm.picArrow.Visible)
             Assert.Same(frm.txtQR, frm.ActiveControl)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReceivesAVisitorByEnterThenAtOnceBySend()
+        Using frm = ShowMain()
+            Scan(frm, "QR0001")
+            Assert.Equal("受付されました", frm.Label1.Text)
+            Assert.Equal("山田商事株式会社 営業部長", frm.lblCorp.Text)
+            Assert.Equal("山田 太郎(ヤマダ タロウ) 様", frm.lblName.Text)
+            Assert.Equal("ストラップ:緑色", frm.lblColor.Text)
+            Assert.Equal(Color.Green, frm.lblColor.ForeColor)
+            Assert.Equal("", frm.txtQR.Text)
+
+            frm.txtQR.Text = "QR0002"
+            frm.cmdSend.PerformClick()
+            Assert.Equal("佐藤 花子(サトウ ハナコ) 様", frm.lblName.Text)
+            Assert.Equal("", frm.txtQR.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StrapColourRules()
+        Using frm = ShowMain()
+            Scan(frm, "QR0002")
+            Assert.Equal("ストラップ:白", frm.lblColor.Text)
+            Assert.Equal(Color.Black, frm.lblColor.ForeColor)
+            Scan(frm, "QR0003")
+            Assert.Equal(Color.Magenta, frm.lblColor.ForeColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FailuresShowTheirMessageAndAnEmptyPanel()
+        Using frm = ShowMain()
+            For Each objCase In {({"", "ユーザ登録情報がありません"}), ({"QR0004", "予約情報がありません"})}
+                Scan(frm, "QR0001")
+                Scan(frm, objCase(0))
+                Assert.Equal(objCase(1), frm.Label1.Text)
+                AssertPanelEmpty(frm)
+            Next
+
+            Scan(frm, "QR0001")
+            OnDialog(Sub(dlg)
+                         dlg.numNo.Value = 3
+                         dlg.cmdSettei.PerformClick()
+                     End Sub)
+            Raise(frm.lblUkeNo, "OnClick", EventArgs.Empty)
+            Scan(frm, "QR0001")
+            Assert.Equal("ブースマスタがありません", frm.Label1.Text)
+            AssertPanelEmpty(frm)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TenTicksAfterAResultBringBackIdle()
+        Using frm = ShowMain()
+            Scan(frm, "QR0001")
+            For intTick = 1 To 9
+                Raise(frm.Timer1, "OnTick", EventArgs.Empty)
+            Next
+            Assert.Equal("受付されました", frm.Label1.Text)
+            Raise(frm.Timer1, "OnTick", EventArgs.Empty)
+            Assert.Equal("QRコードをリーダーにかざしてください", frm.Label1.Text)
+            AssertPanelEmpty(frm)
         End Using
     End Sub
 End Class
