@@ -31,17 +31,23 @@ Public Class FrmMainTests
         Assert.Equal("", frm.lblCorp.Text & frm.lblName.Text & frm.lblColor.Text)
     End Sub
 
-    ' Acts on the 受付Ｎｏ設定 dialog once its modal loop runs.
-    Private Shared Sub OnDialog(action As Action(Of frmUkeNo))
+    ' Clicks the reception number; in the 受付Ｎｏ設定 dialog that opens, enters intNo, then presses
+    ' 設定 or closes the dialog. Returns the dialog's title.
+    Private Shared Function SetReceptionNumber(frm As frmMain, intNo As Integer, blnSettei As Boolean) As String
+        Dim strTitle = ""
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                Dim dlg = Application.OpenForms.OfType(Of frmUkeNo)().FirstOrDefault(Function(f) f.Visible)
                                If dlg Is Nothing Then Exit Sub
                                t.Stop()
-                               action(dlg)
+                               strTitle = dlg.Text
+                               dlg.numNo.Value = intNo
+                               If blnSettei Then dlg.cmdSettei.PerformClick() Else dlg.Close()
                            End Sub
         t.Start()
-    End Sub
+        Raise(frm.lblUkeNo, "OnClick", EventArgs.Empty)
+        Return strTitle
+    End Function
 
     <Fact>
     Public Sub OpensIdle()
@@ -66,21 +72,9 @@ Public Class FrmMainTests
     <Fact>
     Public Sub ReceptionNumberIsSetOnlyBySettei()
         Using frm = ShowMain()
-            Dim strTitle = ""
-            OnDialog(Sub(dlg)
-                         strTitle = dlg.Text
-                         dlg.numNo.Value = 3
-                         dlg.cmdSettei.PerformClick()
-                     End Sub)
-            Raise(frm.lblUkeNo, "OnClick", EventArgs.Empty)
-            Assert.Equal("受付Ｎｏ設定", strTitle)
+            Assert.Equal("受付Ｎｏ設定", SetReceptionNumber(frm, 3, True))
             Assert.Equal("3", frm.lblUkeNo.Text)
-
-            OnDialog(Sub(dlg)
-                         dlg.numNo.Value = 5
-                         dlg.Close()
-                     End Sub)
-            Raise(frm.lblUkeNo, "OnClick", EventArgs.Empty)
+            SetReceptionNumber(frm, 5, False)
             Assert.Equal("3", frm.lblUkeNo.Text)
         End Using
     End Sub
@@ -136,11 +130,7 @@ Public Class FrmMainTests
             Next
 
             Scan(frm, "QR0001")
-            OnDialog(Sub(dlg)
-                         dlg.numNo.Value = 3
-                         dlg.cmdSettei.PerformClick()
-                     End Sub)
-            Raise(frm.lblUkeNo, "OnClick", EventArgs.Empty)
+            SetReceptionNumber(frm, 3, True)
             Scan(frm, "QR0001")
             Assert.Equal("ブースマスタがありません", frm.Label1.Text)
             AssertPanelEmpty(frm)
