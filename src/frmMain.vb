@@ -104,13 +104,19 @@ Public Class frmMain
         Dim enc = System.Text.Encoding.UTF8
         Dim targetURL As String = strApiURLCALL & "?cid=" & cid & "&fid=" & fid
         Dim http As System.Net.WebRequest = System.Net.WebRequest.Create(targetURL)
-        Dim res As System.Net.WebResponse = http.GetResponse()
         Dim objStr As String
-        Using stream As System.IO.Stream = res.GetResponseStream()
-            Using sr As New System.IO.StreamReader(stream, enc)
-                objStr = sr.ReadToEnd()
+        Try
+            Dim res As System.Net.WebResponse = http.GetResponse()
+            Using stream As System.IO.Stream = res.GetResponseStream()
+                Using sr As New System.IO.StreamReader(stream, enc)
+                    objStr = sr.ReadToEnd()
+                End Using
             End Using
-        End Using
+        Catch ex As System.Net.WebException
+            ' An unreachable service, a timeout or an HTTP error status answers no State, which is
+            ' the general failure below.
+            objStr = "{}"
+        End Try
 
         Dim objHash As Hashtable = mobjJsSerializer.Deserialize(Of Hashtable)(objStr)
 

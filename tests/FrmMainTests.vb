@@ -7,7 +7,18 @@ Public Class FrmMainTests
         Dim objUri As New Uri(Configuration.ConfigurationManager.AppSettings("ApiURL"))
         Dim objService As New ReceptionStub.ReceptionService(objUri.GetLeftPart(UriPartial.Authority) & "/")
         objService.Start()
+        Net.WebRequest.RegisterPrefix(objUri.AbsoluteUri & "?cid=QR9999", New FailingService)
     End Sub
+
+    ' Sends the program's request for the code QR9999 to a path where the stand-in answers 404,
+    ' as a service that fails does.
+    Private Class FailingService
+        Implements Net.IWebRequestCreate
+
+        Public Function Create(objUri As Uri) As Net.WebRequest Implements Net.IWebRequestCreate.Create
+            Return Net.WebRequest.Create(New Uri(objUri, "/none"))
+        End Function
+    End Class
 
     ' Raises a control's event as Windows Forms does, through its protected On... method.
     Private Shared Sub Raise(target As Object, method As String, e As EventArgs)
@@ -122,7 +133,7 @@ Public Class FrmMainTests
     <Fact>
     Public Sub FailuresShowTheirMessageAndAnEmptyPanel()
         Using frm = ShowMain()
-            For Each objCase In {({"", "ユーザ登録情報がありません"}), ({"QR0004", "予約情報がありません"})}
+            For Each objCase In {({"QR9999", "受付に失敗しました"}), ({"", "ユーザ登録情報がありません"}), ({"QR0004", "予約情報がありません"})}
                 Scan(frm, "QR0001")
                 Scan(frm, objCase(0))
                 Assert.Equal(objCase(1), frm.Label1.Text)
