@@ -99,10 +99,9 @@ Public Class frmMain
 
         Dim strApiURLCALL As String = System.Configuration.ConfigurationManager.AppSettings("ApiURL")
 
-        Dim cid = strCid
         Dim fid = lblUkeNo.Text
         Dim enc = System.Text.Encoding.UTF8
-        Dim targetURL As String = strApiURLCALL & "?cid=" & cid & "&fid=" & fid
+        Dim targetURL As String = strApiURLCALL & "?cid=" & strCid & "&fid=" & fid
         Dim http As System.Net.WebRequest = System.Net.WebRequest.Create(targetURL)
         Dim objStr As String
         Try
